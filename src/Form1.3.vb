@@ -417,7 +417,10 @@ Partial Public Class Form1
         End If
         ProgList.SmallImageList.ImageSize = ImageSize
 
-        Dim mDirInfo As New DirectoryInfo(Environment.GetFolderPath(Environment.SpecialFolder.Programs))
+        Dim mProgramsPath As String = Environment.GetFolderPath(Environment.SpecialFolder.Programs)
+        ' Where the system names no Programs folder, the device's own Start Menu is read.
+        If mProgramsPath = "" Then mProgramsPath = "\windows\Start Menu\Programs"
+        Dim mDirInfo As New DirectoryInfo(mProgramsPath)
         Dim mFiles As FileInfo() = mDirInfo.GetFiles()
         ReDim ProgString(0 To mFiles.Count - 1)
 

@@ -2,6 +2,10 @@ Imports System.Runtime.InteropServices
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' coredll.dll is the Windows CE system library. The native call expects cbFileInfo to be the
+    ''' byte size of psfi, so SHFILEINFO must keep the native field layout and order.
+    ''' </summary>
     Private Declare Function SHGetFileInfo Lib "coredll.dll" (ByVal pszPath As String, _
             ByVal dwFileAttributes As Integer, _
             ByRef psfi As SHFILEINFO, _

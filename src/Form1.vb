@@ -166,13 +166,6 @@ Partial Public Class Form1
     Private nIndex As Object = 0
 
     ''' <summary>
-    ''' coredll.dll is the Windows CE system library. The native call expects cbFileInfo to be the
-    ''' byte size of psfi, so SHFILEINFO must keep the native field layout and order.
-    ''' </summary>
-    Private Declare Ansi Function SHGetFileInfo Lib "coredll.dll" (ByRef pszPath As String, ByVal dwFileAttributes As Integer, _
-        ByRef psfi As SHFILEINFO, ByVal cbFileInfo As Integer, ByVal uFlags As Integer) As IntPtr
-
-    ''' <summary>
     ''' Runs the message loop on the My.Forms default instance, so code that uses My.Forms.Form1
     ''' reaches this same running form. Closing it ends the loop.
     ''' </summary>
