@@ -40,6 +40,33 @@ Partial Public Class Form1
         RunProg("\windows\poutlook.exe", "calendar -vm")
     End Sub
 
+    Private Sub Phone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Phone.Click
+        DoAnimHome(False, True)
+        RunProg("\windows\cprog.exe", "")
+    End Sub
+
+    Private Sub People_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles People.Click
+        DoAnimHome(False, True)
+        RunProg("\windows\poutlook.exe", "contacts")
+    End Sub
+
+    Private Sub SMS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SMS.Click
+        DoAnimHome(False, True)
+        RunProg("\windows\tmail.exe", My.Resources.Rs1.String1)
+    End Sub
+
+    Private Sub Email_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Email.Click
+        DoAnimHome(False, True)
+        RunProg("\windows\tmail.exe", "")
+    End Sub
+
+    ''' <summary>
+    ''' Brings back the tiles that a launch sent away; tiles already in place don't move.
+    ''' </summary>
+    Private Sub Form1_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+        DoAnimHome(True, True)
+    End Sub
+
     Private Sub Calender_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Calender.Paint
         e.Graphics.DrawString(CalenderText, Me.Font, mBrushCalendar, DrawX, 10, mStringFormat)
     End Sub
@@ -282,6 +309,59 @@ Partial Public Class Form1
             SearchPage.BringToFront()
             DoAnimSearch(True)
             PageSearch = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Start: back to Home from whichever page shows, leaving that page the way Arrow_Click does.
+    ''' An open Search page is closed; on Home nothing else happens.
+    ''' </summary>
+    Private Sub btstart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btstart.Click
+        If PageSearch Then
+            btright_Click(sender, e)
+        End If
+        If PageHome Then
+            Exit Sub
+        ElseIf PagePictures Then
+            DoAnimPictures(False)
+            PicturesPage.Visible = False
+            PagePictures = False
+        ElseIf PagePrograms Then
+            DoAnimPrograms(False)
+            ProgramsPage.Visible = False
+            PagePrograms = False
+        ElseIf PageFavProgs Then
+            DoAnimShortcuts(False)
+            FavProgsPage.Visible = False
+            PageFavProgs = False
+        ElseIf PageOffice Then
+            DoAnimOffice(False)
+            OfficePage.Visible = False
+            PageOffice = False
+        End If
+        HomePage.Visible = True
+        DoAnimHome(True, False)
+        If Me.Width = 240 Then
+            Arrow.Image = My.Resources.Rs1.QArrow
+        Else
+            Arrow.Image = My.Resources.Rs1.VArrow
+        End If
+        PageHome = True
+        ReloadGesture(HomePage)
+        Me.Refresh()
+    End Sub
+
+    ''' <summary>
+    ''' Back: one step. Closes an open Search page; else Pictures and Programs go to Home, FavProgs
+    ''' to Programs and Office to FavProgs. On Home it does nothing.
+    ''' </summary>
+    Private Sub btleft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btleft.Click
+        If PageSearch Then
+            btright_Click(sender, e)
+        ElseIf PagePrograms Then
+            btstart_Click(sender, e)
+        ElseIf PagePictures Or PageFavProgs Or PageOffice Then
+            Arrow_Click(sender, e)
         End If
     End Sub
 
@@ -567,8 +647,8 @@ Partial Public Class Form1
     Private Sub DLGFolder_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DLGFolder.SelectedIndexChanged
         Cursor.Current = Cursors.WaitCursor
         Dim dirString As String
-        If LBLFolder.Text = "\" Then
-            ' The root "\" already ends in a separator, so no extra backslash is added.
+        If LBLFolder.Text = Path.DirectorySeparatorChar Then
+            ' The root, a lone separator, already ends in one, so no extra backslash is added.
             dirString = LBLFolder.Text & DLGFolder.Text
         Else
             dirString = LBLFolder.Text & "\" & DLGFolder.Text
@@ -717,7 +797,7 @@ Partial Public Class Form1
     Private Sub BTNup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTNup.Click
 
         ' At the root there is no parent, so Up does nothing there.
-        If LBLFolder.Text <> "\" Then
+        If LBLFolder.Text <> Path.DirectorySeparatorChar Then
             Dim mFolders As New DirectoryInfo(LBLFolder.Text)
 
             mFolders = mFolders.Parent

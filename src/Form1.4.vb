@@ -333,7 +333,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub PhoneSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PhoneSearch.Click
-        RunProg("windows\shfind.exe", "")
+        RunProg("\windows\shfind.exe", "")
     End Sub
     ''' <summary>
     ''' Positions and speeds are given for a 240-pixel-wide form and are doubled on wider forms.
