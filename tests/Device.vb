@@ -99,7 +99,7 @@ Friend Module Device
     End Sub
 
     Friend Sub Raise(ByVal target As Control, ByVal method As String, ByVal args As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {args})
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {args})
     End Sub
 
     ''' <summary>The lines that the device's stand-in programs wrote, once count of them are there.</summary>
