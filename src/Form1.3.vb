@@ -617,6 +617,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub AddNewItemToFav()
         CheckBox1.Checked = False
+        ' No file is chosen yet, so Apply answers "File not selected" until one is.
+        LBLFile.Text = ""
         DLGFolder.Enabled = True
         DLGFile.Enabled = True
 

@@ -124,8 +124,11 @@ Friend Module Device
                 Next
             End Sub
         watch.Start()
-        act()
-        watch.Dispose()
+        Try
+            act()
+        Finally
+            watch.Dispose()
+        End Try
         Return text
     End Function
 

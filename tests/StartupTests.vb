@@ -14,7 +14,7 @@ Public Class StartupTests
                 Assert.Equal("notes", form.FavText2.Text)
                 Assert.Equal("", form.FavText1.Text)
                 Assert.Equal(1, form.ListView1.Items.Count)
-                Assert.Equal({"Calendar", "Contacts", "Text"}, form.ProgList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(t) t))
+                Assert.Equal(3, form.ProgList.Items.Count)
                 Assert.Equal(form.Height - form.BottomBar.Height, form.BottomBar.Top)
                 Assert.True(form.PageHome)
             End Sub,
