@@ -77,7 +77,7 @@ Public Class StartupTests
                 Pump(300)
                 Assert.Equal(0, form.HomePage.Top)
 
-                Drag(form.Pictures, 80, 10, 10)
+                Drag(form.Pictures, 80, -600, 10)
                 Assert.True(WaitFor(Function() form.HomePage.Top = form.Display.Bottom - form.HomePage.Height))
             End Sub)
     End Sub
