@@ -125,10 +125,25 @@ Public Class StartupTests
             End Sub)
     End Sub
 
-    ''' <summary>A press on target at y = fromY, held for milliseconds, released at y = toY.</summary>
+    <Fact>
+    Public Sub A_tap_on_a_tile_that_flies_out_in_its_click_scrolls_nothing()
+        Run(Sub(form)
+                Dim press As New MouseEventArgs(MouseButtons.Left, 1, 20, 20, 0)
+                Cursor.Position = form.People.PointToScreen(press.Location)
+                Raise(form.People, "OnMouseDown", press)
+                Tap(form.People)
+                Raise(form.People, "OnMouseUp", press)
+                Pump(300)
+                Assert.Equal(0, form.HomePage.Top)
+            End Sub)
+    End Sub
+
+    ''' <summary>A press on target at y = fromY, held for milliseconds, released at y = toY; the pointer moves with it.</summary>
     Private Sub Drag(ByVal target As Control, ByVal fromY As Integer, ByVal toY As Integer, Optional ByVal milliseconds As Integer = 100)
+        Cursor.Position = target.PointToScreen(New Point(20, fromY))
         Raise(target, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 20, fromY, 0))
         Threading.Thread.Sleep(milliseconds)
+        Cursor.Position = target.PointToScreen(New Point(20, toY))
         Raise(target, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 20, toY, 0))
     End Sub
 

@@ -56,8 +56,11 @@ Namespace Microsoft.WindowsMobile.Gestures
             Next
         End Sub
 
+        ' Points are taken from the pointer on the screen, not from e.Location: a control that moves
+        ' between the press and the release (a tile that flies out in its Click) would turn a tap
+        ' into a flick.
         Private Sub Pointer_Down(ByVal sender As Object, ByVal e As MouseEventArgs)
-            mStart = CType(sender, Control).PointToScreen(e.Location)
+            mStart = Control.MousePosition
             mStartTime = DateTime.Now
             mPressed = True
         End Sub
@@ -65,7 +68,7 @@ Namespace Microsoft.WindowsMobile.Gestures
         Private Sub Pointer_Up(ByVal sender As Object, ByVal e As MouseEventArgs)
             If Not mPressed Then Return
             mPressed = False
-            Dim endPoint As Point = CType(sender, Control).PointToScreen(e.Location)
+            Dim endPoint As Point = Control.MousePosition
             Dim dx As Integer = endPoint.X - mStart.X
             Dim dy As Integer = mStart.Y - endPoint.Y
             Dim distance As Double = Math.Sqrt(dx * dx + dy * dy)
