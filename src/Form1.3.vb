@@ -527,6 +527,8 @@ Partial Public Class Form1
             ProgString(mCount) = mFiles(mCount).FullName
             iImg.Dispose()
             iImg = Nothing
+            ' The Icon does not own the shell's handle, so it is destroyed here.
+            DestroyIcon(myShFileInfo.hIcon)
             mItem = Nothing
 
         Next
@@ -744,8 +746,13 @@ Partial Public Class Form1
             BuildShortcuts()
         Else
             If LBLFile.Text <> "" Then
-                ' Target is folder plus file name; the bare name becomes the tile label.
-                loadPath = LBLFolder.Text & "\" & LBLFile.Text
+                ' Target is folder plus file name; the bare name becomes the tile label. The root, a
+                ' lone separator, already ends in one, so no extra backslash is added.
+                If LBLFolder.Text = Path.DirectorySeparatorChar Then
+                    loadPath = LBLFolder.Text & LBLFile.Text
+                Else
+                    loadPath = LBLFolder.Text & "\" & LBLFile.Text
+                End If
                 Select Case WorkingFavItem
                     Case 1
                         FavItemProg(0) = loadPath

@@ -12,6 +12,9 @@ Partial Public Class Form1
             ByVal cbFileInfo As Integer, _
             ByVal uFlags As Integer) As IntPtr
 
+    ''' <summary>Frees an icon handle, such as the hIcon that SHGetFileInfo fills.</summary>
+    Private Declare Function DestroyIcon Lib "coredll.dll" (ByVal hIcon As IntPtr) As Boolean
+
     ''' <summary>
     ''' FavID is the even index of a slot's pair in FavItemProg, and FavID + 1 holds its file name.
     ''' Because of On Error Resume Next, a failing lookup or Process.Start is skipped without any
@@ -150,6 +153,8 @@ Partial Public Class Form1
                 TitleText = vbNullString
                 g.Dispose()
                 g = Nothing
+                MyIcon.Dispose()
+                DestroyIcon(SHFI.hIcon)
             ElseIf FavItemProg(i) = "none" Then
                 Select Case i
                     Case 0
@@ -560,6 +565,7 @@ Partial Public Class Form1
         Units = GraphicsUnit.Pixel
         'draw image
         G.DrawImage(Original, DestinationRectangle, OriginalRectangle, Units)
+        G.Dispose()
         'return the resized image
         Return ImageBox
     End Function

@@ -1,7 +1,8 @@
 /* Stand-in for the Windows Mobile device's coredll.dll (the Windows CE system library): only
- * SHGetFileInfo, which fills hIcon with a plain 32 x 32 icon for a file that exists. The icon is a
- * libgdiplus bitmap handle, the kind Mono's Icon.FromHandle takes. "\" in the path is read as "/",
- * as MONO_IOMAP does for managed code. Built into libcoredll.so beside WP7V2.exe. */
+ * SHGetFileInfo, which fills hIcon with a plain 32 x 32 icon for a file that exists, and DestroyIcon,
+ * which frees it. The icon is a libgdiplus bitmap handle, the kind Mono's Icon.FromHandle takes.
+ * "\" in the path is read as "/", as MONO_IOMAP does for managed code. Built into libcoredll.so beside
+ * WP7V2.exe. */
 #include <stdint.h>
 #include <stdlib.h>
 #include <string.h>
@@ -58,4 +59,10 @@ void *SHGetFileInfo(const char *pszPath, int dwFileAttributes, SHFILEINFO *psfi,
     GdipCreateHICONFromBitmap(bitmap, &psfi->hIcon);
     GdipDisposeImage(bitmap);
     return psfi->hIcon != NULL ? (void *)1 : NULL;
+}
+
+/* Frees an hIcon that SHGetFileInfo gave; nonzero when there was one. */
+int DestroyIcon(void *hIcon)
+{
+    return hIcon != NULL && GdipDisposeImage(hIcon) == 0;
 }

@@ -56,6 +56,18 @@ Public Class PagesTests
 
                 Tap(form.Fav3)
                 Assert.Equal("tool.exe", Launched(1).Last().Trim())
+
+                ' A file straight in the root follows the root's one separator.
+                Dim rootFile As String = "/" & Path.GetFileName(Folder) & ".txt"
+                File.WriteAllText(rootFile, "")
+                Try
+                    Tap(form.Fav4)
+                    form.DLGFile.SelectedItem = Path.GetFileName(rootFile)
+                    Tap(form.DlgApply)
+                    Assert.Equal(rootFile, File.ReadAllLines("progsettings.txt")(6))
+                Finally
+                    File.Delete(rootFile)
+                End Try
             End Sub,
             Sub()
                 Directory.CreateDirectory(Path.Combine(Folder, "sub"))
