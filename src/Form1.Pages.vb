@@ -127,8 +127,8 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Fills ListView1 with 60 x 40 thumbnails from the "pics" folder next to the executable. Item
-    ''' order, ImageIndex and PictureText index stay the same, because mCount3 counts only accepted
-    ''' files.
+    ''' order, ImageIndex and PictureText index stay the same, because mPictureCount counts only
+    ''' accepted files.
     ''' </summary>
     Private Sub BuildPictureList()
 
@@ -157,7 +157,7 @@ Partial Public Class Form1
 
         Dim picCount As Integer = mPictures.Length
         ListView1.View = Windows.Forms.View.LargeIcon
-        Dim mCount3 As Integer = 0
+        Dim mPictureCount As Integer = 0
         mImageList = New ImageList
         mImageList.ImageSize = New Size(60, 40)
         ListView1.LargeImageList = mImageList
@@ -183,14 +183,14 @@ Partial Public Class Form1
                     myimage.Dispose()
                     myimage = Nothing
 
-                    ' Uses mCount3, not mCounter, because skipped files add no image to the list.
-                    item.ImageIndex = mCount3
+                    ' Uses mPictureCount, not mCounter, because skipped files add no image to the list.
+                    item.ImageIndex = mPictureCount
 
                     ListView1.Items.Add(item)
-                    PictureText(mCount3) = mPictures(mCounter).ToString
+                    PictureText(mPictureCount) = mPictures(mCounter).ToString
 
                     item = Nothing
-                    mCount3 = mCount3 + 1
+                    mPictureCount = mPictureCount + 1
 
                 End If
 
@@ -556,8 +556,8 @@ Partial Public Class Form1
         On Error Resume Next
         For mCount = 0 To ProgList.Items.Count - 1
             If ProgList.Items.Item(mCount).Selected = True Then
-                Dim foo As New System.Diagnostics.ProcessStartInfo
-                With foo
+                Dim progDetails As New System.Diagnostics.ProcessStartInfo
+                With progDetails
                     .FileName = ProgString(mCount)
                     .UseShellExecute = True
                 End With
@@ -568,7 +568,7 @@ Partial Public Class Form1
                     ProgList.Items.Item(mCount).Selected = False
                     Exit Sub
                 Else
-                    System.Diagnostics.Process.Start(foo)
+                    System.Diagnostics.Process.Start(progDetails)
                     ProgList.Items.Item(mCount).Selected = False
                     Exit For
                 End If

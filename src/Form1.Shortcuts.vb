@@ -279,15 +279,15 @@ Partial Public Class Form1
         ' settings.txt lives.
         Dim workingpath As String = Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase
         workingpath = workingpath.Substring(0, workingpath.LastIndexOf("\") + 1)
-        Dim Settings As System.IO.StreamReader = System.IO.File.OpenText(workingpath & "settings.txt")
+        Dim SettingsIO As System.IO.StreamReader = System.IO.File.OpenText(workingpath & "settings.txt")
         Dim x As Integer
 
         ' Line one is the program reload option and line two the picture reload option.
         ' MainSettings must already hold at least two slots.
         For x = 0 To 1
-            MainSettings(x) = Settings.ReadLine()
+            MainSettings(x) = SettingsIO.ReadLine()
         Next x
-        Settings.Close()
+        SettingsIO.Close()
 
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
