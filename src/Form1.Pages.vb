@@ -19,7 +19,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub AppointmentChanged()
         If SystemState.CalendarNextAppointmentSubject <> "" Then
-            AppointmentText = CStr(SystemState.CalendarNextAppointmentSubject) & Chr(13) & Chr(10) & CStr(SystemState.CalendarNextAppointmentStart.Hour) & ":" & CStr(SystemState.CalendarNextAppointmentStart.Minute) & " (" & SystemState.CalendarNextAppointmentLocation & ")"
+            AppointmentText = SystemState.CalendarNextAppointmentSubject & Chr(13) & Chr(10) & CStr(SystemState.CalendarNextAppointmentStart.Hour) & ":" & CStr(SystemState.CalendarNextAppointmentStart.Minute) & " (" & SystemState.CalendarNextAppointmentLocation & ")"
         Else
             AppointmentText = "No upcoming appointment"
         End If
@@ -173,7 +173,7 @@ Partial Public Class Form1
 
             ' Files of 512000 bytes or more are skipped before any bitmap is decoded.
             If mFileLength < 512000 Then
-                mExtension = Path.GetExtension(mPictures(mCounter).ToString)
+                mExtension = Path.GetExtension(mPictures(mCounter))
 
                 ' The extension is compared in lower case, so ".JPG" is accepted as well.
                 If mExtension.ToLower = ".jpg" Or mExtension.ToLower = ".bmp" Or mExtension.ToLower = ".png" Or mExtension.ToLower = ".jpeg" Then
@@ -187,7 +187,7 @@ Partial Public Class Form1
                     item.ImageIndex = mPictureCount
 
                     ListView1.Items.Add(item)
-                    PictureText(mPictureCount) = mPictures(mCounter).ToString
+                    PictureText(mPictureCount) = mPictures(mCounter)
 
                     item = Nothing
                     mPictureCount = mPictureCount + 1
@@ -481,7 +481,6 @@ Partial Public Class Form1
 
         Dim ImageSize As Size
         Dim myShFileInfo As New SHFILEINFO
-        Dim hImg As IntPtr
 
         ' Clear also removes the columns, so a column is added again below.
         ProgList.Clear()
@@ -512,7 +511,7 @@ Partial Public Class Form1
             ' ".lnk"; a shorter name throws here.
             mItem.Text = mFiles(mCount).Name.Substring(0, mFiles(mCount).Name.Length - 4)
 
-            hImg = SHGetFileInfo(mFiles(mCount).FullName, 0, myShFileInfo, Marshal.SizeOf(myShFileInfo), SHGFI_ICON)
+            SHGetFileInfo(mFiles(mCount).FullName, 0, myShFileInfo, Marshal.SizeOf(myShFileInfo), SHGFI_ICON)
 
             Dim iImg As Icon = Icon.FromHandle(myShFileInfo.hIcon)
             mImageList.Images.Add(iImg)

@@ -98,10 +98,9 @@ Partial Public Class Form1
             ElseIf FavItemProg(i) <> "office" And FavItemProg(i) <> "none" Then
 
                 Dim SHFI As New SHFILEINFO
-                Dim himg As IntPtr
                 ' With SHGFI_ICON the call fills SHFI.hIcon, and the size passed tells the native
                 ' side how large the structure is.
-                himg = SHGetFileInfo(FavItemProg(i), 0, SHFI, Marshal.SizeOf(SHFI), SHGFI_ICON)
+                SHGetFileInfo(FavItemProg(i), 0, SHFI, Marshal.SizeOf(SHFI), SHGFI_ICON)
                 Dim MyIcon As Icon = Icon.FromHandle(SHFI.hIcon)
                 ' The icon is drawn into a bitmap of its own size so it can be shown as a
                 ' PictureBox image.
