@@ -19,7 +19,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub AppointmentChanged()
         If SystemState.CalendarNextAppointmentSubject <> "" Then
-            AppointmentText = SystemState.CalendarNextAppointmentSubject & Chr(13) & Chr(10) & CStr(SystemState.CalendarNextAppointmentStart.Hour) & ":" & CStr(SystemState.CalendarNextAppointmentStart.Minute) & " (" & SystemState.CalendarNextAppointmentLocation & ")"
+            AppointmentText = SystemState.CalendarNextAppointmentSubject & vbCrLf & CStr(SystemState.CalendarNextAppointmentStart.Hour) & ":" & CStr(SystemState.CalendarNextAppointmentStart.Minute) & " (" & SystemState.CalendarNextAppointmentLocation & ")"
         Else
             AppointmentText = "No upcoming appointment"
         End If
@@ -435,7 +435,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
-        MsgBox("Developed by:" & Chr(13) & Chr(10) & "Sample Developer" & Chr(13) & Chr(10) & "Sample Town, Sample Country" & Chr(13) & Chr(10) & "2010")
+        MsgBox("Developed by:" & vbCrLf & "Sample Developer" & vbCrLf & "Sample Town, Sample Country" & vbCrLf & "2010")
     End Sub
 
     Private Sub GestureRecognizer2_Scroll(ByVal sender As Object, ByVal e As Microsoft.WindowsMobile.Gestures.GestureScrollEventArgs) Handles GestureRecognizer2.Scroll

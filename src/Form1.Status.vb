@@ -71,7 +71,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub mToday_Changed(ByVal sender As Object, ByVal e As EventArgs)
-        CalenderText = SystemState.Date.ToString("dddd") & Chr(13) & Chr(10) & SystemState.Date.ToString("d MMMM yyyy")
+        CalenderText = SystemState.Date.ToString("dddd") & vbCrLf & SystemState.Date.ToString("d MMMM yyyy")
         Calender.Refresh()
     End Sub
 
